@@ -27,7 +27,7 @@ Public Class Form1
           losowa = Int(1000000 * Rnd())
           losowa = CStr(losowa)
           req.Method = "POST"
-          dim sPostData as string = ""
+          dim sPostData as string = dane
           dim arrPostData() as Byte = System.Text.Encoding.UTF8.GetBytes(sPostData)
           req.ContentType = "application/x-www-form-urlencoded"
 
