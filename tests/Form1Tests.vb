@@ -1,5 +1,3 @@
-Imports System.Net
-
 ' Windows Forms tests stay in this one class, so they never run in parallel.
 Public Class Form1Tests
     Private answered As String
