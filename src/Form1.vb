@@ -32,27 +32,33 @@ Public Class Form1
           req.ContentType = "application/x-www-form-urlencoded"
 
         req.ContentLength = arrPostData.Length
+        Dim oStream as Stream = Nothing
+        Dim oResponse as WebResponse = Nothing
+        Dim oReader as StreamReader = Nothing
         try
           ' Kod wysyła żądanie.
-          Dim oStream as Stream = req.GetRequestStream
+          oStream = req.GetRequestStream
           oStream.Write(arrPostData, 0, arrPostData.Length)
           oStream.Close
             
           ' Kod ustanawia połączenie z serwerem.
-          Dim oResponse as WebResponse = req.GetResponse
+          oResponse = req.GetResponse
           oStream = oResponse.GetResponseStream 
-          Dim oReader as StreamReader = new StreamReader(oStream)
+          oReader = new StreamReader(oStream)
             
           ' Kod odczytuje odpowiedź serwera.
           response = oReader.ReadToEnd
           getURL = response
-          ' Zakończenie, zwolnienie zasobów.
-          oReader.Close
-          oStream.Close
-          oResponse.Close
+          catch ex as WebException
+            If ex.Response IsNot Nothing Then ex.Response.Close
+            getURL = "error"
           catch
             getURL = "error"
           finally
+          ' Zakończenie, zwolnienie zasobów.
+          If oReader IsNot Nothing Then oReader.Close
+          If oStream IsNot Nothing Then oStream.Close
+          If oResponse IsNot Nothing Then oResponse.Close
           end try
     end function
     
