@@ -19,13 +19,9 @@ Public Class Form1
           dim response as string
           dim requestString as string = "https://dev.miriro.example" & plik
           dim req as HttpWebRequest = HttpWebRequest.Create(requestString)
-          dim losowa as integer
           ' Milliseconds, so 250000 waits up to 250 seconds.
           req.Timeout = 250000
           req.KeepAlive = false
-          Randomize()
-          losowa = Int(1000000 * Rnd())
-          losowa = CStr(losowa)
           req.Method = "POST"
           dim sPostData as string = dane
           dim arrPostData() as Byte = System.Text.Encoding.UTF8.GetBytes(sPostData)
@@ -68,7 +64,6 @@ Public Class Form1
     ''' </summary>
     Public Sub New()
         Try
-            Dim blad As Boolean = False
             Dim html_raw As Object = getURL("/internet.asp", "")
             ' InStr returns the match position, or zero when absent, so any reply containing "ok"
             ' passes and the "error" fallback from getURL fails.
@@ -100,7 +95,6 @@ Public Class Form1
             If dr = DialogResult.Yes Then
                 e.Cancel = False
             Else
-                Dim errorek As Boolean = True
                 e.Cancel = True
             End If
         End If
