@@ -16,15 +16,13 @@ Public Class Form1
     ''' Any failure while sending or reading returns the string "error" instead of throwing.
     ''' </summary>
     function getURL(byVal plik as string, byVal dane as string) as object
-          dim response as string
           dim requestString as string = "https://dev.miriro.example" & plik
           dim req as HttpWebRequest = HttpWebRequest.Create(requestString)
           ' Milliseconds, so 250000 waits up to 250 seconds.
           req.Timeout = 250000
           req.KeepAlive = false
           req.Method = "POST"
-          dim sPostData as string = dane
-          dim arrPostData() as Byte = System.Text.Encoding.UTF8.GetBytes(sPostData)
+          dim arrPostData() as Byte = System.Text.Encoding.UTF8.GetBytes(dane)
           req.ContentType = "application/x-www-form-urlencoded"
 
         req.ContentLength = arrPostData.Length
@@ -43,8 +41,7 @@ Public Class Form1
           oReader = new StreamReader(oStream)
             
           ' Kod odczytuje odpowiedź serwera.
-          response = oReader.ReadToEnd
-          getURL = response
+          getURL = oReader.ReadToEnd
           catch ex as WebException
             If ex.Response IsNot Nothing Then ex.Response.Close
             getURL = "error"
